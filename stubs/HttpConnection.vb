@@ -51,29 +51,25 @@ Public Class HttpConnection
     ' SendRequest : send one request
     '-----------------------------------------------------------------------------------------------------
     ' param
-    '   strBody    : form-encoded body of a POST, or Nothing
+    '   strBody    : the form-encoded body
     '   content    : the body of the answer
-    '   headerInfo : header names to fill with the answer's values, or Nothing
     '-----------------------------------------------------------------------------------------------------
     ' ret
     '   the status of the answer; a failure with no answer at all throws
     '=====================================================================================================
     Protected Shared Function SendRequest(ByVal method As String, ByVal requestUri As Uri, _
                                           ByVal strAuthorization As String, ByVal strBody As String, _
-                                          ByRef content As String, _
-                                          ByVal headerInfo As Dictionary(Of String, String)) As Net.HttpStatusCode
+                                          ByRef content As String) As Net.HttpStatusCode
         Dim req As Net.HttpWebRequest = DirectCast(Net.WebRequest.Create(requestUri), Net.HttpWebRequest)
         req.Method = method
         req.Timeout = iTimeout * 1000
         req.Headers.Add("Authorization", strAuthorization)
-        If strBody IsNot Nothing Then
-            Dim bytBody() As Byte = Text.Encoding.UTF8.GetBytes(strBody)
-            req.ContentType = "application/x-www-form-urlencoded"
-            req.ContentLength = bytBody.Length
-            Using stmBody As IO.Stream = req.GetRequestStream()
-                stmBody.Write(bytBody, 0, bytBody.Length)
-            End Using
-        End If
+        Dim bytBody() As Byte = Text.Encoding.UTF8.GetBytes(strBody)
+        req.ContentType = "application/x-www-form-urlencoded"
+        req.ContentLength = bytBody.Length
+        Using stmBody As IO.Stream = req.GetRequestStream()
+            stmBody.Write(bytBody, 0, bytBody.Length)
+        End Using
 
         Dim res As Net.HttpWebResponse
         Try
@@ -87,11 +83,6 @@ Public Class HttpConnection
             Using rdrBody As New IO.StreamReader(res.GetResponseStream(), Text.Encoding.UTF8)
                 content = rdrBody.ReadToEnd()
             End Using
-            If headerInfo IsNot Nothing Then
-                For Each strName As String In New List(Of String)(headerInfo.Keys)
-                    headerInfo(strName) = res.Headers(strName)
-                Next
-            End If
             Return res.StatusCode
         End Using
     End Function

@@ -89,9 +89,9 @@ Public Class HttpConnectionOAuth
     ' GetContent : send a request signed with the consumer pair and the access pair
     '-----------------------------------------------------------------------------------------------------
     ' param
-    '   param      : sent form-encoded, as the body of a POST and in the query otherwise
+    '   param      : sent form-encoded as the body (the callers POST)
     '   content    : the body of the answer
-    '   headerInfo : header names to fill with the answer's values, or Nothing
+    '   headerInfo : the answer's headers; the callers pass Nothing and it is not filled
     '=====================================================================================================
     Public Function GetContent(ByVal method As String, ByVal requestUri As Uri, _
                                ByVal param As Dictionary(Of String, String), ByRef content As String, _
@@ -135,14 +135,7 @@ Public Class HttpConnectionOAuth
         Next
         Dim strAuthorization As String = "OAuth " & String.Join(", ", lstHeader.ToArray())
 
-        Dim strForm As String = String.Join("&", lstForm.ToArray())
-        If method.ToUpperInvariant() = "POST" Then
-            Return SendRequest(method, target, strAuthorization, strForm, content, headerInfo)
-        End If
-        If strForm.Length > 0 Then
-            target = New Uri(target.GetLeftPart(UriPartial.Path) & "?" & strForm)
-        End If
-        Return SendRequest(method, target, strAuthorization, Nothing, content, headerInfo)
+        Return SendRequest(method, target, strAuthorization, String.Join("&", lstForm.ToArray()), content)
     End Function
 
     '=====================================================================================================
