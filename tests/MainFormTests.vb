@@ -5,13 +5,6 @@ Public Class MainFormTests
         Return frm.lbMain.Items.Cast(Of Object)().Select(Function(o) o.ToString()).ToArray()
     End Function
 
-    Private Shared Sub FillStock(ByVal frm As frmMain, ByVal ParamArray items() As String)
-        For Each str As String In items
-            frm.txbText.Text = str
-            frm.btnMoveStock.PerformClick()
-        Next
-    End Sub
-
     <Fact>
     Public Sub StartLoadsTheShippedFilesIntoTheTemplateList()
         Using frm As frmMain = StartMain()

@@ -63,6 +63,14 @@ Friend Module TestProgram
         tim.Start()
     End Sub
 
+    ''' <summary>Adds each item to the stock through ストックへ追加.</summary>
+    Sub FillStock(ByVal frm As frmMain, ByVal ParamArray items() As String)
+        For Each str As String In items
+            frm.txbText.Text = str
+            frm.btnMoveStock.PerformClick()
+        Next
+    End Sub
+
     ''' <summary>Each word of the store as "category|word|sub1|sub2|sub3|sub4", in its order.</summary>
     Function WordRows(ByVal words As clsWordManagement) As String()
         Dim lst As New List(Of String)

@@ -94,8 +94,7 @@ Public Class TwitterTests
     Public Sub PostingAStockItemConfirmsPostsAndDropsRefusedTokens()
         Using frm As frmMain = StartMain(), server As New StandIn
             SignIn()
-            frm.txbText.Text = "投稿する文章"
-            frm.btnMoveStock.PerformClick()
+            FillStock(frm, "投稿する文章")
             AcceptDialogs(2)
             frm.cmiTwitter.PerformClick()
             Assert.Equal("投稿する文章", server.NextPost())
@@ -111,10 +110,7 @@ Public Class TwitterTests
     Public Sub AutoPostPostsTheStockOldestFirstAndCountsDown()
         Using frm As frmMain = StartMain(), server As New StandIn
             SignIn()
-            For Each str As String In {"一番目", "二番目"}
-                frm.txbText.Text = str
-                frm.btnMoveStock.PerformClick()
-            Next
+            FillStock(frm, "一番目", "二番目")
             AcceptDialogs(1)
             frm.miAutoTwitter.PerformClick()
             Assert.Equal("一番目", server.NextPost())
