@@ -13,15 +13,6 @@ Friend Module TestProgram
         End Get
     End Property
 
-    ''' <summary>A new folder holding copies of the shipped words.slr and template.slr.</summary>
-    Function CopyDataFiles() As String
-        Dim strDir As String = NewFolder()
-        For Each strName As String In {WORDS_FILE, TEMPLATE_FILE}
-            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strName), IO.Path.Combine(strDir, strName))
-        Next
-        Return strDir
-    End Function
-
     Function NewFolder() As String
         Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(strDir)
@@ -29,11 +20,14 @@ Friend Module TestProgram
     End Function
 
     ''' <summary>
-    ''' Points the Options' paths at copies of the shipped files and starts the main form, whose Load
-    ''' runs Init.
+    ''' Points the Options' paths at copies of the shipped words.slr and template.slr in a new folder
+    ''' and starts the main form, whose Load runs Init.
     ''' </summary>
     Function StartMain() As frmMain
-        Dim strDir As String = CopyDataFiles()
+        Dim strDir As String = NewFolder()
+        For Each strName As String In {WORDS_FILE, TEMPLATE_FILE}
+            IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, strName), IO.Path.Combine(strDir, strName))
+        Next
         Options.txbWordsPath.Text = IO.Path.Combine(strDir, WORDS_FILE)
         Options.txbTemplatesPath.Text = IO.Path.Combine(strDir, TEMPLATE_FILE)
         ' frmMain_Load refuses a second copy with a modal message: fail here rather than wait on it.
