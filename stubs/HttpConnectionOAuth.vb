@@ -115,8 +115,10 @@ Public Class HttpConnectionOAuth
             signedParams.Add(Encode(kv.Key), Encode(kv.Value))
         Next
         For Each kv As KeyValuePair(Of String, String) In param
-            signedParams.Add(Encode(kv.Key), Encode(kv.Value))
-            lstForm.Add(Encode(kv.Key) & "=" & Encode(kv.Value))
+            Dim strName As String = Encode(kv.Key)
+            Dim strValue As String = Encode(kv.Value)
+            signedParams.Add(strName, strValue)
+            lstForm.Add(strName & "=" & strValue)
         Next
         Dim lstSigned As New List(Of String)
         For Each kv As KeyValuePair(Of String, String) In signedParams
