@@ -21,7 +21,6 @@ Public Class frmTemplateEntry
 
         txbTemplate.Clear()
         iIndex = -1
-        bEdit = False
 
     End Sub
 

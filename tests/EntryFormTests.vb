@@ -73,6 +73,7 @@ Public Class EntryFormTests
             AcceptDialogs(1, Sub()
                                  dlg.txbTemplate.Text = "%色%の空"
                                  dlg.btnEntry.PerformClick()
+                                 dlg.btnNew.PerformClick()
                                  AcceptDialogs(1)
                                  dlg.btnOk.PerformClick()
                              End Sub)
