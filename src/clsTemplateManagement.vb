@@ -151,12 +151,12 @@ Err_AddTemplate:
     Public Function GetTemplate(ByVal index As Integer, ByRef str As String) As Integer
         Dim func As Integer
         func = -1
-        ' Zero or negative indexes return -1 and leave str unchanged.
-        If index > 0 Then
+        ' Zero or negative indexes, or an empty list, return -1 and leave str unchanged.
+        If index > 0 And iCount > 0 Then
             If index > iCount Then
                 Dim newIndex As Integer
                 ' An index past the end wraps, offset by one. Example: with 5 templates, index
-                ' 7 gives 7 Mod 5 + 1 = 3, and index 6 gives 2. This Mod needs iCount above 0.
+                ' 7 gives 7 Mod 5 + 1 = 3, and index 6 gives 2.
                 newIndex = (index Mod iCount) + 1
                 str = Templates(newIndex)
                 func = 0

@@ -62,6 +62,7 @@ Public Class MakeTests
         Dim str As String = ""
         Assert.Equal(-1, Make(0, str))
         Assert.Equal(-1, Make(1, str))
+        Assert.Equal(-1, cTemplates.GetTemplate(1, str))
     End Sub
 
 End Class
