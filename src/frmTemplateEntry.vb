@@ -181,7 +181,8 @@ Public Class frmTemplateEntry
             btResult = MsgBox("変更内容を保存しますか", MsgBoxStyle.YesNo, INFO_MSG)
             If btResult = MsgBoxResult.No Then
 
-                ' btnOk's DialogResult is OK, so setting None is what keeps the dialog open.
+                ' btnOk's DialogResult is OK, so setting None is what keeps the dialog open, here and
+                ' when rebuilding or saving fails.
                 Me.DialogResult = Windows.Forms.DialogResult.None
             Else
 
@@ -189,12 +190,14 @@ Public Class frmTemplateEntry
                 If UpdateTemplates() < 0 Then
 
                     MsgBox("テンプレートの整理に失敗しました")
+                    Me.DialogResult = Windows.Forms.DialogResult.None
                     Return
                 End If
 
                 If SaveTemplatesFile(strTemplatePath) < 0 Then
 
                     MsgBox("テンプレートファイルの保存に失敗しました", , INFO_MSG)
+                    Me.DialogResult = Windows.Forms.DialogResult.None
                     Return
                 End If
 

@@ -233,14 +233,18 @@ Public Class frmWordEntry
         If bEdit Then
             ret = MsgBox("変更内容を保存しますか", MsgBoxStyle.YesNo, INFO_MSG)
             If ret = MsgBoxResult.No Then
-                ' On Yes the dialog closes with OK even if rebuilding or saving fails; the failure
-                ' is only reported.
+                ' None keeps the dialog open, here and when rebuilding or saving fails, so the user
+                ' can try again or cancel.
                 Me.DialogResult = Windows.Forms.DialogResult.None
             Else
                 If UpdateWords() < 0 Then
                     MsgBox("単語の整理に失敗しました", MsgBoxStyle.OkOnly, INFO_MSG)
+                    Me.DialogResult = Windows.Forms.DialogResult.None
                 Else
-                    If SaveWordsFile(strWordPath) < 0 Then MsgBox("単語ファイルの保存に失敗しました", MsgBoxStyle.OkOnly, INFO_MSG)
+                    If SaveWordsFile(strWordPath) < 0 Then
+                        MsgBox("単語ファイルの保存に失敗しました", MsgBoxStyle.OkOnly, INFO_MSG)
+                        Me.DialogResult = Windows.Forms.DialogResult.None
+                    End If
                 End If
             End If
         End If

@@ -5,19 +5,35 @@ Public Class EntryFormTests
         Return lv.Items.Cast(Of ListViewItem)().Select(Function(it) String.Join("|", it.SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text))).ToArray()
     End Function
 
+    ''' <summary>
+    ''' Presses OK with the file's path on a folder, which cannot be written as the file, and again
+    ''' with the path back; gives the dialog's result after the first press, None while it stays open.
+    ''' </summary>
+    Private Shared Function OkFailingThenSaving(ByVal dlg As Form, ByVal btnOk As Button, ByRef strPath As String) As DialogResult
+        Dim strKeep As String = strPath
+        strPath = NewFolder()
+        AcceptDialogs(2)
+        btnOk.PerformClick()
+        OkFailingThenSaving = dlg.DialogResult
+        strPath = strKeep
+        AcceptDialogs(1)
+        btnOk.PerformClick()
+    End Function
+
     <Fact>
     Public Sub WordEntryAddsAWordAndOkSavesTheWordsFile()
         Using frm As frmMain = StartMain()
             Dim dlg As frmWordEntry = Global.prjSkylera.My.MyProject.Forms.frmWordEntry
+            Dim drFailed As DialogResult
             AcceptDialogs(1, Sub()
                                  dlg.cbCategory.Text = "色"
                                  dlg.txbWord.Text = "青"
                                  dlg.cbSubCategory1.Text = "場所"
                                  dlg.btnEntry.PerformClick()
-                                 AcceptDialogs(1)
-                                 dlg.btnOk.PerformClick()
+                                 drFailed = OkFailingThenSaving(dlg, dlg.btnOk, strWordPath)
                              End Sub)
             frm.miEditWord.PerformClick()
+            Assert.Equal(DialogResult.None, drFailed)
             Assert.Equal(0, LoadWordsFile(strWordPath))
             Assert.Equal(10, cWords.Count())
             Dim str As String = ""
@@ -70,14 +86,15 @@ Public Class EntryFormTests
     Public Sub TemplateEntryAddsATemplateSavesItAndRefreshesTheMainList()
         Using frm As frmMain = StartMain()
             Dim dlg As frmTemplateEntry = Global.prjSkylera.My.MyProject.Forms.frmTemplateEntry
+            Dim drFailed As DialogResult
             AcceptDialogs(1, Sub()
                                  dlg.txbTemplate.Text = "%色%の空"
                                  dlg.btnEntry.PerformClick()
                                  dlg.btnNew.PerformClick()
-                                 AcceptDialogs(1)
-                                 dlg.btnOk.PerformClick()
+                                 drFailed = OkFailingThenSaving(dlg, dlg.btnOk, strTemplatePath)
                              End Sub)
             frm.miEditTemplate.PerformClick()
+            Assert.Equal(DialogResult.None, drFailed)
             Assert.Equal("%色%の空", frm.cmbTemplate.Items(4))
             cTemplates = New clsTemplateManagement
             Assert.Equal(0, LoadTemplatesFile(strTemplatePath))
