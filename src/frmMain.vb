@@ -333,7 +333,7 @@ Public Class frmMain
         FileOpen(FileNo, sfdMain.FileName, OpenMode.Output)
 
         ' From here on an error while writing jumps to L0, so the file is still closed. The normal
-        ' path also falls through L0 and L1.
+        ' path also falls through L0 and L1, where only an error is reported.
         On Error GoTo L0
 
         For Each Temp In lbMain.Items
@@ -344,7 +344,8 @@ Public Class frmMain
 L0:
         FileClose(FileNo)
 
-L1:     On Error GoTo 0
+L1:     If Err.Number <> 0 Then MsgBox("エクスポートに失敗しました", MsgBoxStyle.OkOnly, INFO_MSG)
+        On Error GoTo 0
     End Sub
 
     ''' <summary>バージョン情報</summary>

@@ -112,6 +112,28 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub ExportSaysSoWhenTheFileCannotBeWritten()
+        Using frm As frmMain = StartMain()
+            FillStock(frm, "一行目")
+            frm.sfdMain.InitialDirectory = NewFolder()
+            frm.sfdMain.OverwritePrompt = False
+            Dim strTitle As String = Nothing
+            ' Another handle holds the file unshared, so the export cannot open it.
+            Using fs As IO.FileStream = IO.File.Open(IO.Path.Combine(frm.sfdMain.InitialDirectory, "output.txt"), IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
+                AcceptDialogs(1, Sub()
+                                     AcceptDialogs(1, Sub()
+                                                          strTitle = OpenDialog().Text
+                                                          OpenDialog().AcceptButton.PerformClick()
+                                                      End Sub)
+                                     OpenDialog().AcceptButton.PerformClick()
+                                 End Sub)
+                frm.miExportStock.PerformClick()
+            End Using
+            Assert.Equal("確認", strTitle)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OptionsLoadAnotherWordsFileAndSetTheInterval()
         Using frm As frmMain = StartMain()
             Dim strPath As String = IO.Path.Combine(NewFolder(), "other.slr")

@@ -37,6 +37,12 @@ Friend Module TestProgram
         Return frm
     End Function
 
+    ''' <summary>The modal dialog on top that still waits for an answer, if any.</summary>
+    Function OpenDialog() As Form
+        Return Application.OpenForms.Cast(Of Form)().LastOrDefault( _
+            Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.DialogResult = DialogResult.None)
+    End Function
+
     ''' <summary>
     ''' Answers each of the next n modal dialogs by pressing its accept button, the first of them by
     ''' answer where given, as the user's input there; a dialog that answer itself opens needs an
@@ -45,8 +51,7 @@ Friend Module TestProgram
     Sub AcceptDialogs(ByVal n As Integer, Optional ByVal answer As Action = Nothing)
         Dim tim As New Timer With {.Interval = 100}
         AddHandler tim.Tick, Sub()
-                                 Dim frm As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault( _
-                                     Function(f) f.Modal AndAlso f.AcceptButton IsNot Nothing AndAlso f.DialogResult = DialogResult.None)
+                                 Dim frm As Form = OpenDialog()
                                  If frm Is Nothing Then Exit Sub
                                  n -= 1
                                  If n <= 0 Then tim.Stop()
