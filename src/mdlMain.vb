@@ -284,6 +284,7 @@ L1:
         End If
 
         strTemplate = ""
+        strOutput = ""
         ret = cTemplates.GetTemplate(indexWord, strTemplate)    'テンプレートを取得
 
         If (ret >= 0) Then
@@ -376,6 +377,7 @@ L0:
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
