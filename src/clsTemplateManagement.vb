@@ -1,5 +1,5 @@
 ''' <summary>
-''' Holds up to TEMPLSTE_MAX distinct, non-empty template strings in slots 1 to iCount. Slot 0
+''' Holds up to TEMPLATE_MAX distinct, non-empty template strings in slots 1 to iCount. Slot 0
 ''' is never used, so every public index is 1-based.
 ''' </summary>
 Public Class clsTemplateManagement
@@ -12,7 +12,7 @@ Public Class clsTemplateManagement
     ''' This is the most entries AddTemplate will store. Once iCount reaches it, further adds
     ''' return -1.
     ''' </summary>
-    Private Const TEMPLSTE_MAX As Integer = 1000
+    Private Const TEMPLATE_MAX As Integer = 1000
 
     '=====================================================================================================
     ' member variables
@@ -80,16 +80,16 @@ Public Class clsTemplateManagement
             GoTo Exit_AddTemplate
         End If
 
-        If iCount < TEMPLSTE_MAX Then
+        If iCount < TEMPLATE_MAX Then
             ' This grows only when the upper bound cannot hold iCount + 1. Example: upper
             ' bound 100 with iCount 100 becomes 101 + 100 = 201.
             If (Templates.Length - 1) <= iCount Then
                 Dim newSize As Integer
                 newSize = Templates.GetLength(0) + TEMPLATE_REDIM
-                ' This clamps the last step so the upper bound never passes TEMPLSTE_MAX. The
+                ' This clamps the last step so the upper bound never passes TEMPLATE_MAX. The
                 ' iCount check above keeps index 1000 the highest one written.
-                If newSize >= TEMPLSTE_MAX Then
-                    newSize = TEMPLSTE_MAX
+                If newSize >= TEMPLATE_MAX Then
+                    newSize = TEMPLATE_MAX
                 End If
                 ReDim Preserve Templates(newSize)
             End If

@@ -44,7 +44,7 @@ Me.cbSubCategory2 = New System.Windows.Forms.ComboBox
 Me.cbSubCategory4 = New System.Windows.Forms.ComboBox
 Me.chSubCate1 = New System.Windows.Forms.ColumnHeader
 Me.chSubCate2 = New System.Windows.Forms.ColumnHeader
-Me.chSuvCate3 = New System.Windows.Forms.ColumnHeader
+Me.chSubCate3 = New System.Windows.Forms.ColumnHeader
 Me.chSubCate4 = New System.Windows.Forms.ColumnHeader
 Me.SuspendLayout()
 '
@@ -131,7 +131,7 @@ Me.btnDelete.UseVisualStyleBackColor = True
 Me.lvWords.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-Me.lvWords.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.chCategory, Me.chWord, Me.chSubCate1, Me.chSubCate2, Me.chSuvCate3, Me.chSubCate4})
+Me.lvWords.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.chCategory, Me.chWord, Me.chSubCate1, Me.chSubCate2, Me.chSubCate3, Me.chSubCate4})
 Me.lvWords.Font = New System.Drawing.Font("MS UI Gothic", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
 Me.lvWords.FullRowSelect = True
 Me.lvWords.GridLines = True
@@ -246,10 +246,10 @@ Me.chSubCate1.Width = 120
 Me.chSubCate2.Text = "サブ2"
 Me.chSubCate2.Width = 120
 '
-'chSuvCate3
+'chSubCate3
 '
-Me.chSuvCate3.Text = "サブ3"
-Me.chSuvCate3.Width = 120
+Me.chSubCate3.Text = "サブ3"
+Me.chSubCate3.Width = 120
 '
 'chSubCate4
 '
@@ -309,6 +309,6 @@ End Sub
     Friend WithEvents cbSubCategory4 As System.Windows.Forms.ComboBox
     Friend WithEvents chSubCate1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents chSubCate2 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents chSuvCate3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chSubCate3 As System.Windows.Forms.ColumnHeader
     Friend WithEvents chSubCate4 As System.Windows.Forms.ColumnHeader
 End Class
