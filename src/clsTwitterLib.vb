@@ -48,7 +48,7 @@ Public Class clsTwitterLib
         End Get
     End Property
 
-    Private Const ACCESS_TOKEN As String = "https://api.twitter.com/oauth/access_token"
+    Private Const TWAPI_ACCESS_TOKEN As String = "https://api.twitter.com/oauth/access_token"
 
     Private Const TWAPI_WRITE As String = "http://api.twitter.com/1/statuses/update.xml"
     Private Const CONS_KEY As String = "YOUR_CONSUMER_KEY"
@@ -59,7 +59,7 @@ Public Class clsTwitterLib
         Try
             ' A False result sets res. A thrown exception shows a message box and returns
             ' False with res untouched, as does success.
-            ret = httpCon.Authenticate(ACCESS_TOKEN, id, pass)
+            ret = httpCon.Authenticate(TWAPI_ACCESS_TOKEN, id, pass)
             If ret = False Then
                 res = MSG_CANT_AUTH
                 Exit Try

@@ -84,14 +84,14 @@ Module mdlMain
 
             Do Until (EOF(lFile))
 
-                Dim strWord As String
-                strWord = LineInput(lFile)
+                Dim strLine As String
+                strLine = LineInput(lFile)
                 Dim strArr() As String
                 ' Empty fields are removed, so later categories shift left. "a,b,,c" gives c as
                 ' category 1. With at most 6 parts, the last part keeps any further commas.
-                strArr = strWord.Split(",", 6, StringSplitOptions.RemoveEmptyEntries)
+                strArr = strLine.Split(",", 6, StringSplitOptions.RemoveEmptyEntries)
 
-                ' Field 0 is the word and field 1 its reading. Lines with fewer than two fields
+                ' Field 0 is the category and field 1 the word. Lines with fewer than two fields
                 ' are skipped.
                 If strArr.Length >= 2 Then
 
@@ -141,15 +141,15 @@ Module mdlMain
         Dim lCnt As Integer
         Dim lRtn As Integer
 
-        Dim strWord, strReading, strCat1, strCat2, strCat3, strCat4 As String
+        Dim strCategory, strWord, strCat1, strCat2, strCat3, strCat4 As String
 
         Dim i As Integer
         Dim lFile As Integer
 
         SaveWordsFile = -1
 
+        strCategory = ""
         strWord = ""
-        strReading = ""
 
         strCat1 = ""
         strCat2 = ""
@@ -162,10 +162,10 @@ Module mdlMain
             FileOpen(lFile, strPath, OpenMode.Output)
             ' Indexes are 1-based. Entries that GetWordAndCategory fails on are not written.
             For i = 1 To lCnt
-                lRtn = cWords.GetWordAndCategory(i, strWord, strReading, strCat1, strCat2, strCat3, strCat4)
+                lRtn = cWords.GetWordAndCategory(i, strCategory, strWord, strCat1, strCat2, strCat3, strCat4)
                 If lRtn = 0 Then
                     ' Empty categories leave trailing commas, which loading drops again.
-                    PrintLine(lFile, strWord & "," & strReading & "," & strCat1 & "," & strCat2 & "," & strCat3 & "," & strCat4)
+                    PrintLine(lFile, strCategory & "," & strWord & "," & strCat1 & "," & strCat2 & "," & strCat3 & "," & strCat4)
                 End If
             Next
 
@@ -269,23 +269,23 @@ L1:
         Dim istart As Integer
         Dim ret As Integer
         Dim rand As Integer
-        Dim indexWord As Integer
+        Dim indexTemplate As Integer
 
         Make = -1
 
         On Error GoTo L0
 
         'index が0以下のばあいはランダムにテンプレートを読み込み
-        indexWord = index
+        indexTemplate = index
 
         ' Zero or a negative index asks GetTemplate for a random template.
         If index <= 0 Then
-            indexWord = cRandom.Next()
+            indexTemplate = cRandom.Next()
         End If
 
         strTemplate = ""
         strOutput = ""
-        ret = cTemplates.GetTemplate(indexWord, strTemplate)    'テンプレートを取得
+        ret = cTemplates.GetTemplate(indexTemplate, strTemplate)    'テンプレートを取得
 
         If (ret >= 0) Then
             istart = 0
