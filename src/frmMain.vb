@@ -413,7 +413,7 @@ L1:     If Err.Number <> 0 Then MsgBox("エクスポートに失敗しました"
             End If
             'twitter認証チェック
             If cTwitter.AccessToken.Length <= 0 Then
-                MsgBox("認証ができていません。オプションより認証を行って下さい", MsgBoxStyle.OkOnly, INFO_MSG)
+                MsgBox(MSG_AUTH_TWITTER, MsgBoxStyle.OkOnly, INFO_MSG)
                 Exit Sub
             End If
 

@@ -22,7 +22,7 @@ Public Class frmOption
 
     Private Sub btnWordsPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWordsPath.Click
         ofdOption.Title = OFD_TITLE_WORD
-        ofdOption.FileName = "words.slr"
+        ofdOption.FileName = WORDS_FILE
         If ofdOption.ShowDialog = Windows.Forms.DialogResult.OK Then
             If txbWordsPath.Text.CompareTo(ofdOption.FileName) = 0 Then Exit Sub
             txbWordsPath.Text = ofdOption.FileName
@@ -31,7 +31,7 @@ Public Class frmOption
 
     Private Sub btnTemplatesPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTemplatesPath.Click
         ofdOption.Title = OFD_TITLE_TEMPLATE
-        ofdOption.FileName = "template.slr"
+        ofdOption.FileName = TEMPLATE_FILE
         If ofdOption.ShowDialog = Windows.Forms.DialogResult.OK Then
             If txbTemplatesPath.Text.CompareTo(ofdOption.FileName) = 0 Then Exit Sub
             txbTemplatesPath.Text = ofdOption.FileName

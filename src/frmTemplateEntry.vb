@@ -30,12 +30,12 @@ Public Class frmTemplateEntry
 
         Dim strTmp As String = txbTemplate.Text.Trim()
         ' The text is trimmed before the check, so whitespace-only input counts as empty and the
-        ' 400 limit applies to the trimmed length.
-        If strTmp.Length <= 0 Or strTmp.Length > 400 Then
+        ' TEMPLATE_LENGTH_MAX limit applies to the trimmed length.
+        If strTmp.Length <= 0 Or strTmp.Length > TEMPLATE_LENGTH_MAX Then
 
             strMsg = "テンプレートの入力が不正です"
             strMsg += Environment.NewLine
-            strMsg += "1文字以上" & 400 & "文字以内で入力してください"
+            strMsg += "1文字以上" & TEMPLATE_LENGTH_MAX & "文字以内で入力してください"
             MsgBox(strMsg, , INFO_MSG)
         ElseIf (iIndex < 0) Then
 
@@ -238,7 +238,7 @@ Public Class frmTemplateEntry
 
         Dim iCaret As Integer, strTmp As String
         iCaret = txbTemplate.SelectionStart
-        strTmp = "%" & cbCategory.SelectedItem & "%"
+        strTmp = SPLIT_MARK & cbCategory.SelectedItem & SPLIT_MARK
         ' Assigning Text moves the caret, so it is set again after the inserted token. For
         ' example, "abc" with the caret at 1 and category X gives "a%X%bc" with the caret at 4.
         txbTemplate.Text = txbTemplate.Text.Insert(iCaret, strTmp)

@@ -33,19 +33,19 @@ Public Class frmWordEntry
 
         ' Trimmed lengths are checked, so "  ab " counts as 2 and must be within 1 to 10
         ' characters.
-        If sCategory.Length <= 0 Or sCategory.Length > 10 Then
+        If sCategory.Length <= 0 Or sCategory.Length > CATEGORY_LENGTH_MAX Then
             sMsg = "カテゴリの入力が不正です"
             sMsg &= Environment.NewLine()
-            sMsg &= "1文字以上" & 10 & "文字以内で入力してください"
+            sMsg &= "1文字以上" & CATEGORY_LENGTH_MAX & "文字以内で入力してください"
             MsgBox(sMsg, MsgBoxStyle.OkOnly, INFO_MSG)
             Exit Sub
         End If
 
         sWord = txbWord.Text.Trim
-        If sWord.Length <= 0 Or sWord.Length > 30 Then
+        If sWord.Length <= 0 Or sWord.Length > WORD_LENGTH_MAX Then
             sMsg = "単語の入力が不正です"
             sMsg &= Environment.NewLine()
-            sMsg &= "1文字以上" & 30 & "文字以内で入力してください"
+            sMsg &= "1文字以上" & WORD_LENGTH_MAX & "文字以内で入力してください"
             MsgBox(sMsg, MsgBoxStyle.OkOnly, INFO_MSG)
             Exit Sub
         End If

@@ -316,7 +316,7 @@ L1:
 
                 '次の%を検索
                 '%がみつかれば先頭から検索始点までの文字列は単語である
-                indexPos = strTemplate.IndexOf("%", istart)
+                indexPos = strTemplate.IndexOf(SPLIT_MARK, istart)
 
                 ' A % with no closing % ends the loop, so the text after an unmatched % is
                 ' dropped.
