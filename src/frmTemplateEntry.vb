@@ -217,7 +217,7 @@ Public Class frmTemplateEntry
 
         For Each strTemplate In lbTemplate.Items
 
-            iAddRet = cTemplates.AddTemplate(strTemplate.ToString)
+            iAddRet = cTemplates.AddTemplate(strTemplate)
         Next
 
         ' Returns 0 only when the rebuilt store holds at least one template, so an empty list
