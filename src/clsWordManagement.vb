@@ -233,9 +233,6 @@ Err_AddWord:
         ' iCount.
         For i = 1 To iCategorys
 
-            Dim subCnt As Integer
-            subCnt = 0
-
             For j = 1 To iCount
                 If tmpWords(j).Category = strCategorys(i) Then
                     tmpCnt = tmpCnt + 1
@@ -407,7 +404,7 @@ Exit_GetWord:
         item_count = 0
 
         If pos < 0 Then
-            GoTo Exit_GetWord
+            GoTo Exit_GetWordPro
         End If
 
         For i = 1 To iCount
@@ -432,7 +429,7 @@ Exit_GetWord:
         Next i
 
         If item_count <= 0 Then
-            GoTo Exit_GetWord
+            GoTo Exit_GetWordPro
         End If
 
         ' pos is 0-based and wraps over the matches. Example: matches at words 3, 8 and 20
@@ -444,7 +441,7 @@ Exit_GetWord:
             GetWordPro = 0
         End If
 
-Exit_GetWord:
+Exit_GetWordPro:
         Exit Function
 
     End Function
