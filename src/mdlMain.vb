@@ -297,7 +297,6 @@ L1:
             strWord = ""
             strHld = ""
 
-            strOutput = ""
             Do
                 '最初の単語が見つかる位置をしらべる
                 indexPos = strTemplate.IndexOf(SPLIT_MARK, istart)
